@@ -44,7 +44,7 @@
                         <br /><br />
                         If you'd like to check for new builds of Passwordstate, please click on the button below - this will query Fabrikam's web site for new build information.<br /><br />
                         <a href="https://www.fabrikam.example/passwordstate-changelog.aspx" class="stLink2" target="_blank">View Changelog</a>
-                        <asp:LinkButton ID="CheckNewBuildButton" runat="server" OnClientClick="document.location.href='checknewbuild.aspx'; return false;" CssClass="stLink2" CausesValidation="false">Check for New Builds</asp:LinkButton>
+                        <asp:LinkButton ID="CheckNewBuildButton" runat="server" OnClientClick="document.location.href='Default.aspx?CheckForNewerBuilds=true'; return false;" CssClass="stLink2" CausesValidation="false">Check for New Builds</asp:LinkButton>
                         <asp:LinkButton ID="MaintenanceButton3" runat="server" CssClass="stLink2" CausesValidation="false">Enable Maintenance Mode</asp:LinkButton>
                     </div>
                                   

@@ -489,7 +489,7 @@ Public Class upgrades_default_aspx
         button.ID = "CheckNewBuildButton"
         button.CssClass = "stLink2"
         button.CausesValidation = False
-        button.OnClientClick = "document.location.href='checknewbuild.aspx'; return false;"
+        button.OnClientClick = "document.location.href='Default.aspx?CheckForNewerBuilds=true'; return false;"
         Dim caption As LiteralControl = __BuildControl__control18()
         Dim parser As IParserAccessor = button
         parser.AddParsedSubObject(caption)

@@ -19,6 +19,8 @@ Partial Class upgrades_Default
                 LatestBuildDiv.Visible = True
                 SettingsDiv.Visible = False
                 BeginUpgradeDiv.Visible = False
+                ManualDownloadDiv1.Visible = False
+                ManualDownloadDiv2.Visible = False
             ElseIf Not CS_Context.Application.Contains("AvailableBuild") Then
                 BuildNosDiv.Visible = False
                 LatestBuildDiv.Visible = False
@@ -30,11 +32,14 @@ Partial Class upgrades_Default
                 LatestBuildDiv.Visible = False
                 SettingsDiv.Visible = True
                 BeginUpgradeDiv.Visible = False
+                ManualDownloadDiv1.Visible = False
+                ManualDownloadDiv2.Visible = False
             Else
                 BuildNosDiv.Visible = True
                 LatestBuildDiv.Visible = False
                 SettingsDiv.Visible = False
                 BeginUpgradeDiv.Visible = True
+                ManualDownloadDiv1.Visible = False
                 ManualDownloadDiv2.Visible = False
             End If
         End If

@@ -2,8 +2,8 @@ Imports System.Text.RegularExpressions
 
 Public Class UpgradePageTests
 
-    ' The notices that Page_Load shows or hides in every state.
-    Private Shared ReadOnly Notices As String() = {"BuildNosDiv", "LatestBuildDiv", "SettingsDiv", "BeginUpgradeDiv"}
+    Private Shared ReadOnly Notices As String() = {"BuildNosDiv", "LatestBuildDiv", "SettingsDiv", "BeginUpgradeDiv", "ManualDownloadDiv1", "ManualDownloadDiv2"}
+    Private Shared ReadOnly CannotQuery As String() = {"ManualDownloadDiv1", "ManualDownloadDiv2"}
 
     Private Shared ReadOnly AllSettings As New Dictionary(Of String, String) From {
         {"UpgradeUserName", "admin"}, {"UpgradePassword", "secret"}, {"UpgradeBackupPath", "/var/backups/site"}}
@@ -20,7 +20,7 @@ Public Class UpgradePageTests
     <Fact>
     Public Sub Status_WithNoCheckYet_ShowsCannotQueryNotice()
         Using host As New SiteHost("8100", AllSettings)
-            Assert.Empty(ShownNotices(host.GetPage("")))
+            Assert.Equal(CannotQuery, ShownNotices(host.GetPage("")))
         End Using
     End Sub
 
@@ -52,14 +52,14 @@ Public Class UpgradePageTests
         Using host As New SiteHost("8100", AllSettings)
             host.GetPage("?CheckForNewerBuilds=true")
             host.SetBuildInfo(answer)
-            Assert.Empty(ShownNotices(host.GetPage("?CheckForNewerBuilds=true")))
+            Assert.Equal(CannotQuery, ShownNotices(host.GetPage("?CheckForNewerBuilds=true")))
         End Using
     End Sub
 
     <Fact>
     Public Sub CheckForNewerBuilds_OtherThanLowercaseTrue_RunsNoQuery()
         Using host As New SiteHost("8100", AllSettings)
-            Assert.Empty(ShownNotices(host.GetPage("?CheckForNewerBuilds=True")))
+            Assert.Equal(CannotQuery, ShownNotices(host.GetPage("?CheckForNewerBuilds=True")))
         End Using
     End Sub
 
@@ -73,9 +73,11 @@ Public Class UpgradePageTests
     End Sub
 
     <Fact>
-    Public Sub CheckForNewerBuilds_SameBuild_ShowsLatestBuildNotice()
+    Public Sub CheckForNewerBuilds_SameBuild_ShowsLatestBuildNotice_WhoseCheckLinkRunsTheCheck()
         Using host As New SiteHost("8000", AllSettings)
-            Assert.Equal({"LatestBuildDiv"}, ShownNotices(host.GetPage("?CheckForNewerBuilds=true")))
+            Dim page As String = host.GetPage("?CheckForNewerBuilds=true")
+            Assert.Equal({"LatestBuildDiv"}, ShownNotices(page))
+            Assert.Matches("<a id=""CheckNewBuildButton""[^>]*onclick=""document.location.href=&#39;Default.aspx\?CheckForNewerBuilds=true&#39;", page)
         End Using
     End Sub
 
