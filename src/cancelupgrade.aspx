@@ -1,0 +1,1 @@
+<%@ Page Language="VB" AutoEventWireup="false" CodeFile="cancelupgrade.aspx.vb" Inherits="upgrades_cancelupgrade" %>
