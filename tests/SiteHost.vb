@@ -68,7 +68,7 @@ Public NotInheritable Class SiteHost
         Return Client.PostAsync("/upgrades/Default.aspx", New FormUrlEncodedContent(fields)).Result.Content.ReadAsStringAsync().Result
     End Function
 
-    Public Shared Function FreePort() As Integer
+    Private Shared Function FreePort() As Integer
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
