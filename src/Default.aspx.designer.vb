@@ -349,9 +349,8 @@ Public Class upgrades_default_aspx
         Dim head As New HtmlHead("head")
         Head1 = head
         head.ID = "Head1"
-        Dim link As HtmlLink = __BuildControl__control3()
         Dim parser As IParserAccessor = head
-        parser.AddParsedSubObject(link)
+        parser.AddParsedSubObject(__BuildControl__control3())
         parser.AddParsedSubObject(__BuildControl__control4())
         parser.AddParsedSubObject(__BuildControl__control5())
         parser.AddParsedSubObject(__BuildControllitHead())
@@ -446,9 +445,8 @@ Public Class upgrades_default_aspx
         Dim div As New HtmlGenericControl("div")
         BuildNosDiv = div
         div.ID = "BuildNosDiv"
-        Dim firstLiteral As LiteralControl = __BuildControl__control12()
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control12())
         parser.AddParsedSubObject(__BuildControlCurrentBuildLabel())
         parser.AddParsedSubObject(__BuildControl__control13())
         parser.AddParsedSubObject(__BuildControlAvailableBuildLabel())
@@ -490,9 +488,8 @@ Public Class upgrades_default_aspx
         button.CssClass = "stLink2"
         button.CausesValidation = False
         button.OnClientClick = "document.location.href='Default.aspx?CheckForNewerBuilds=true'; return false;"
-        Dim caption As LiteralControl = __BuildControl__control18()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control18())
         Return button
     End Function
 
@@ -511,9 +508,8 @@ Public Class upgrades_default_aspx
         button.ID = "MaintenanceButton3"
         button.CssClass = "stLink2"
         button.CausesValidation = False
-        Dim caption As LiteralControl = __BuildControl__control20()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control20())
         Return button
     End Function
 
@@ -525,9 +521,8 @@ Public Class upgrades_default_aspx
         Dim div As New HtmlGenericControl("div")
         LatestBuildDiv = div
         div.ID = "LatestBuildDiv"
-        Dim firstLiteral As LiteralControl = __BuildControl__control16()
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control16())
         parser.AddParsedSubObject(__BuildControlImage1())
         parser.AddParsedSubObject(__BuildControl__control17())
         parser.AddParsedSubObject(__BuildControlCheckNewBuildButton())
@@ -570,9 +565,8 @@ Public Class upgrades_default_aspx
         button.ID = "LinkButton1"
         button.CssClass = "stLink2"
         button.OnClientClick = "cancelUpgrade(); return false;"
-        Dim caption As LiteralControl = __BuildControl__control25()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control25())
         Return button
     End Function
 
@@ -584,9 +578,8 @@ Public Class upgrades_default_aspx
         Dim div As New HtmlGenericControl("div")
         SettingsDiv = div
         div.ID = "SettingsDiv"
-        Dim firstLiteral As LiteralControl = __BuildControl__control23()
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control23())
         parser.AddParsedSubObject(__BuildControlImage4())
         parser.AddParsedSubObject(__BuildControl__control24())
         parser.AddParsedSubObject(__BuildControlLinkButton1())
@@ -628,9 +621,8 @@ Public Class upgrades_default_aspx
         button.CssClass = "stLink2"
         button.CausesValidation = False
         button.OnClientClick = "cancelUpgrade(); return false;"
-        Dim caption As LiteralControl = __BuildControl__control30()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control30())
         Return button
     End Function
 
@@ -649,9 +641,8 @@ Public Class upgrades_default_aspx
         button.ID = "MaintenanceButton1"
         button.CssClass = "stLink2"
         button.CausesValidation = False
-        Dim caption As LiteralControl = __BuildControl__control32()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control32())
         Return button
     End Function
 
@@ -671,9 +662,8 @@ Public Class upgrades_default_aspx
         button.CssClass = "stLink2"
         button.CausesValidation = False
         button.OnClientClick = "UpdateButtonLabel();"
-        Dim caption As LiteralControl = __BuildControl__control34()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control34())
         Return button
     End Function
 
@@ -685,9 +675,8 @@ Public Class upgrades_default_aspx
         Dim div As New HtmlGenericControl("div")
         BeginUpgradeDiv = div
         div.ID = "BeginUpgradeDiv"
-        Dim firstLiteral As LiteralControl = __BuildControl__control28()
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control28())
         parser.AddParsedSubObject(__BuildControlImage3())
         parser.AddParsedSubObject(__BuildControl__control29())
         parser.AddParsedSubObject(__BuildControlCancelUpgradeButton())
@@ -725,9 +714,8 @@ Public Class upgrades_default_aspx
         Dim div As New HtmlGenericControl("div")
         ManualDownloadDiv1 = div
         div.ID = "ManualDownloadDiv1"
-        Dim firstLiteral As LiteralControl = __BuildControl__control37()
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control37())
         parser.AddParsedSubObject(__BuildControlImage5())
         parser.AddParsedSubObject(__BuildControl__control38())
         Return div
@@ -767,9 +755,8 @@ Public Class upgrades_default_aspx
         button.CssClass = "stLink2"
         button.CausesValidation = False
         button.OnClientClick = "cancelUpgrade(); return false;"
-        Dim caption As LiteralControl = __BuildControl__control42()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control42())
         Return button
     End Function
 
@@ -788,9 +775,8 @@ Public Class upgrades_default_aspx
         button.ID = "MaintenanceButton2"
         button.CssClass = "stLink2"
         button.CausesValidation = False
-        Dim caption As LiteralControl = __BuildControl__control44()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control44())
         Return button
     End Function
 
@@ -809,9 +795,8 @@ Public Class upgrades_default_aspx
         button.ID = "BeginUpgradeButton2"
         button.CssClass = "stLink2"
         button.CausesValidation = False
-        Dim caption As LiteralControl = __BuildControl__control46()
         Dim parser As IParserAccessor = button
-        parser.AddParsedSubObject(caption)
+        parser.AddParsedSubObject(__BuildControl__control46())
         Return button
     End Function
 
@@ -823,9 +808,8 @@ Public Class upgrades_default_aspx
         Dim div As New HtmlGenericControl("div")
         ManualDownloadDiv2 = div
         div.ID = "ManualDownloadDiv2"
-        Dim firstLiteral As LiteralControl = __BuildControl__control40()
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control40())
         parser.AddParsedSubObject(__BuildControlImage6())
         parser.AddParsedSubObject(__BuildControl__control41())
         parser.AddParsedSubObject(__BuildControlLinkButton3())
@@ -849,9 +833,8 @@ Public Class upgrades_default_aspx
         panel.Width = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
         panel.Height = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
         panel.CssClass = "mainPanel"
-        Dim firstLiteral As LiteralControl = __BuildControl__control10()
         Dim parser As IParserAccessor = panel
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control10())
         parser.AddParsedSubObject(__BuildControlImage2())
         parser.AddParsedSubObject(__BuildControl__control11())
         parser.AddParsedSubObject(__BuildControlBuildNosDiv())
@@ -877,9 +860,8 @@ Public Class upgrades_default_aspx
         Dim form As New HtmlForm()
         form1 = form
         form.ID = "form1"
-        Dim firstLiteral As LiteralControl = __BuildControl__control7()
         Dim parser As IParserAccessor = form
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control7())
         parser.AddParsedSubObject(__BuildControlRadScriptManager1())
         parser.AddParsedSubObject(__BuildControl__control8())
         parser.AddParsedSubObject(__BuildControlRadAjaxManager1())
@@ -896,9 +878,8 @@ Public Class upgrades_default_aspx
     Private Sub __BuildControlTree(__ctrl As upgrades_default_aspx)
         __ctrl.ViewStateEncryptionMode = System.Web.UI.ViewStateEncryptionMode.Always
         InitializeCulture()
-        Dim firstLiteral As LiteralControl = __BuildControl__control2()
         Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(firstLiteral)
+        parser.AddParsedSubObject(__BuildControl__control2())
         parser.AddParsedSubObject(__BuildControlHead1())
         parser.AddParsedSubObject(__BuildControl__control6())
         parser.AddParsedSubObject(__BuildControlform1())
