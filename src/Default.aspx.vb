@@ -48,7 +48,7 @@ Partial Class upgrades_Default
     Private Sub CheckForAvailableBuilds(ByVal performChecks As Boolean)
         If performChecks Then
             ' Only the exact lowercase value "true" triggers a new query.
-            If Page.Request.QueryString("CheckForNewerBuilds") IsNot Nothing AndAlso Page.Request.QueryString("CheckForNewerBuilds").ToString = "true" Then
+            If Page.Request.QueryString("CheckForNewerBuilds") IsNot Nothing AndAlso Page.Request.QueryString("CheckForNewerBuilds") = "true" Then
                 CS_General.CheckForNewerBuilds()
             End If
         End If
